@@ -27,7 +27,7 @@ Partial Class MainForm
 	Private WithEvents button1 As System.Windows.Forms.Button
 	Private WithEvents btnOpen As System.Windows.Forms.Button
 	Private WithEvents btnSave As System.Windows.Forms.Button
-	Private WithEvents lblInfo As System.Windows.Forms.Label
+	Friend WithEvents lblInfo As System.Windows.Forms.Label
 	Private WithEvents addFilesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
 	Private WithEvents savePlaylistAsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
 	Private WithEvents exitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
@@ -766,7 +766,7 @@ Partial Class MainForm
 		Me.Label3.AutoSize = True
 		Me.Label3.BackColor = System.Drawing.Color.Transparent
 		Me.Label3.Font = New System.Drawing.Font("Tahoma", 18.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label3.ForeColor = System.Drawing.Color.Transparent
+		Me.Label3.ForeColor = System.Drawing.Color.White
 		Me.Label3.Location = New System.Drawing.Point(411, 83)
 		Me.Label3.Name = "Label3"
 		Me.Label3.Size = New System.Drawing.Size(107, 29)
