@@ -67,9 +67,9 @@ Namespace AxWMPLib
         End Sub
 
         Friend Sub Load(ByVal fileName As String)
-            mciSendString("CLOSE " & sAlias, Nothing, 0, IntPtr.Zero)
-            mciSendString("OPEN """ & fileName & """ type MPEGVideo alias " & sAlias & " WAIT", Nothing, 0, IntPtr.Zero)
-            mciSendString("SET " & sAlias & " TIME FORMAT MS", Nothing, 0, IntPtr.Zero)
+            mciSendString("CLOSE " & sAlias, "", 0, IntPtr.Zero)
+            mciSendString("OPEN """ & fileName & """ type MPEGVideo alias " & sAlias & " WAIT", "", 0, IntPtr.Zero)
+            mciSendString("SET " & sAlias & " TIME FORMAT MS", "", 0, IntPtr.Zero)
             eState = WMPLib.WMPPlayState.wmppsStopped
         End Sub
 
@@ -89,18 +89,18 @@ Namespace AxWMPLib
         End Function
 
         Public Sub play()
-            If mciSendString("PLAY " & sAlias, Nothing, 0, IntPtr.Zero) = 0 Then eState = WMPLib.WMPPlayState.wmppsPlaying
+            If mciSendString("PLAY " & sAlias, "", 0, IntPtr.Zero) = 0 Then eState = WMPLib.WMPPlayState.wmppsPlaying
         End Sub
 
         Public Sub pause()
-            If eState = WMPLib.WMPPlayState.wmppsPlaying AndAlso mciSendString("PAUSE " & sAlias, Nothing, 0, IntPtr.Zero) = 0 Then
+            If eState = WMPLib.WMPPlayState.wmppsPlaying AndAlso mciSendString("PAUSE " & sAlias, "", 0, IntPtr.Zero) = 0 Then
                 eState = WMPLib.WMPPlayState.wmppsPaused
             End If
         End Sub
 
         Public Sub [stop]()
-            mciSendString("STOP " & sAlias, Nothing, 0, IntPtr.Zero)
-            mciSendString("SEEK " & sAlias & " TO 0", Nothing, 0, IntPtr.Zero)
+            mciSendString("STOP " & sAlias, "", 0, IntPtr.Zero)
+            mciSendString("SEEK " & sAlias & " TO 0", "", 0, IntPtr.Zero)
             eState = WMPLib.WMPPlayState.wmppsStopped
         End Sub
 
