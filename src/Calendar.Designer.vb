@@ -14,8 +14,7 @@ Partial Class Calendar
 		'
 		'Calendar
 		'
-		Me.AutoSize = True
-		Me.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
+		Me.ClientSize = Me.MonthCalendar1.Size
 		Me.Controls.Add(Me.MonthCalendar1)
 		Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow
 		Me.Name = "Calendar"

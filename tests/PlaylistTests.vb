@@ -18,6 +18,12 @@ Public Class PlaylistTests
     End Sub
 
     <Fact>
+    Public Sub FileNamesAreTitledWithoutFolderAndExtension()
+        Assert.Equal("a.b", Main.FilterFileName("C:\Music\a.b.mp3"))
+        Assert.Equal("noext", Main.FilterFileName("noext"))
+    End Sub
+
+    <Fact>
     Public Sub DroppedFoldersAreWalkedSubfoldersFirstThenByExtension()
         Dim dir As String = Path.Combine(Folder, "music")
         Directory.CreateDirectory(Path.Combine(dir, "sub"))
