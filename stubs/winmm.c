@@ -146,8 +146,9 @@ static struct device *find(const char *alias)
 static long position(struct device *d)
 {
     if (d->playing) {
-        d->position += (long)(now_ms() - d->since);
-        d->since = now_ms();
+        double now = now_ms();
+        d->position += (long)(now - d->since);
+        d->since = now;
     }
     if (d->position >= (d->length > 0 ? d->length : 0)) {
         d->position = d->length > 0 ? d->length : 0;
