@@ -83,8 +83,8 @@ Public MustInherit Class PlayerTest
         End Get
     End Property
 
-    Protected Function Titles() As String()
-        Return Main.lstMediaList.Items.Cast(Of Object).Select(Function(i) i.ToString()).ToArray()
+    Protected Function Titles(Optional ByVal form As Aero.MainForm = Nothing) As String()
+        Return If(form, Main).lstMediaList.Items.Cast(Of Object).Select(Function(i) i.ToString()).ToArray()
     End Function
 
     ''' <summary>A mono 8-bit WAV at 8000 Hz of the given length.</summary>

@@ -73,7 +73,7 @@ Public Class PlaylistTests
         Main.Close()
         Assert.True(File.Exists(Path.Combine(Folder, "gongapl.dat")))
         Dim again As Aero.MainForm = Start()
-        Assert.Equal(before, again.lstMediaList.Items.Cast(Of Object).Select(Function(i) i.ToString()))
+        Assert.Equal(before, Titles(again))
         Assert.Equal("SONGS: 2", again.lblInfo.Text)
         Press(again, "exitToolStripMenuItem")
     End Sub
