@@ -37,12 +37,12 @@ Public Class MP3TagData
         sAlbum = ""
         sYear = ""
 
-        ' Any error, such as a file shorter than 128 bytes, skips the rest; fields read before it
-        ' keep their values.
+        ' Any error, such as a file shorter than 128 bytes, skips to closing the file; fields read
+        ' before it keep their values.
         On Error GoTo L0
 
 
-        Dim fs As System.IO.FileStream = New System.IO.FileStream(filename, IO.FileMode.Open)
+        Dim fs As System.IO.FileStream = New System.IO.FileStream(filename, IO.FileMode.Open, IO.FileAccess.Read)
         ' The ID3v1 tag is the last 128 bytes, starting with "TAG".
         fs.Seek(-128, IO.SeekOrigin.End)
         Dim tagStart As Byte() = New Byte(2) {}
@@ -57,8 +57,8 @@ Public Class MP3TagData
             sAlbum = GetTagData(fs, 30)
             sYear = GetTagData(fs, 4)
         End If
-        fs.Close()
 L0:
+        If fs IsNot Nothing Then fs.Close()
     End Sub
     Private Function GetTagData(ByVal stream As IO.Stream, ByVal length As Integer) As String
         Dim data As Byte() = New Byte(length - 1) {}

@@ -107,7 +107,7 @@ Public Partial Class MainForm
 		' Random.Next(n) returns 0 to n-1, and the current track can be picked again. Callers exit
 		' on an empty list before getting here.
 		Dim n As Integer = di.Next(lstMediaList.Items.Count)
-		lstMediaList.SetSelected(lstMediaList.SelectedIndex, False)
+		If lstMediaList.SelectedIndex >= 0 Then lstMediaList.SetSelected(lstMediaList.SelectedIndex, False)
 		lstMediaList.SelectedIndex = n
 		'stop and start again
 		If mp.Playing = False Then Exit Sub
@@ -466,12 +466,15 @@ End Sub
 	
 	' Delete selected song from the playlist
 	Sub mnuSODelete_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuSODelete.Click
+	If lstMediaList.SelectedIndex < playingIndex Then playingIndex = playingIndex - 1
 	lstMediaList.Items.Remove(lstMediaList.SelectedItem)
+	lblInfo.Text = "SONGS: " & CType(lstMediaList.Items.Count, String)
 	End Sub
 	
 	' Show info dialog of selected song
 	Sub mnuSOShowInfo_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuSOShowInfo.Click
 		Dim playlistdat As PlayListData = CType(lstMediaList.SelectedItem, PlayListData)
+		If playlistdat Is Nothing Then Exit Sub
 		Dim frmInfo As FileInfo = New FileInfo()
 		Dim sTitle As String = playlistdat.Title
 		' The same 8-character time suffix is stripped here, so the info dialog shows the bare
@@ -524,15 +527,15 @@ End Sub
 	'Custom item painting with a different colour for the playing song
 	Sub LstMediaList_DrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles lstMediaList.DrawItem
 		'This is a custom drawn listbox.
-		Dim NormBrush As SolidBrush = New SolidBrush(Color.FromArgb(40, 30, 220))
-		Dim SelBrush As SolidBrush = New SolidBrush(Color.FromArgb(45, 100, 20))
-		Dim curFont As Font = New Font("Tahoma", 12)
-		
 		e.DrawBackground()
 		
 		' The background is drawn first, so even a call with no item (index -1, as when the list
 		' is empty) clears the area.
 		If e.Index < 0 Then Exit Sub
+		
+		Dim NormBrush As SolidBrush = New SolidBrush(Color.FromArgb(40, 30, 220))
+		Dim SelBrush As SolidBrush = New SolidBrush(Color.FromArgb(45, 100, 20))
+		Dim curFont As Font = New Font("Tahoma", 12)
 		
 		If e.Index = playingIndex Then
 			'highlight the playingIndex item
@@ -542,6 +545,9 @@ End Sub
 			e.Graphics.DrawString(lstMediaList.Items(e.Index).ToString(), curFont, NormBrush, new RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height))
 			e.DrawFocusRectangle
 		End If
+		NormBrush.Dispose()
+		SelBrush.Dispose()
+		curFont.Dispose()
 	End Sub
 
 	Sub AddFilesToolStripMenuItemClick(ByVal sender As Object, ByVal e As EventArgs) Handles addFilesToolStripMenuItem.Click 'Opens files 

@@ -19,10 +19,15 @@ Public Class DialogTests
         Dim tag As String = "TAG" & "Title".PadRight(30) & "Artist".PadRight(30, Chr(0)) & "Album".PadRight(30) & "2009"
         Dim song As String = Mp3(Path.Combine(Folder, "tagged.mp3"), 77, tag)
         Assert.Equal({"Title: " & Main.FilterFileName(song), "File: " & song, "Length: 00:02", "Artist: Artist", "Album: Album", "Year: 2009"}, ShowInfo(song))
+        ' A reader that lets others only read, as the device playing the file does on Windows.
+        Using reader As New FileStream(song, FileMode.Open, FileAccess.Read, FileShare.Read)
+            Assert.Equal("Artist: Artist", ShowInfo(song)(3))
+        End Using
     End Sub
 
     <Fact>
     Public Sub ShowInfoLeavesTheTagEmptyForAnUntaggedFile()
+        Key(Keys.Alt Or Keys.I)
         Dim song As String = Wav(Path.Combine(Folder, "plain.wav"), 1000)
         Assert.Equal({"Title: " & Main.FilterFileName(song), "File: " & song, "Length: 00:01", "Artist: ", "Album: ", "Year: "}, ShowInfo(song))
     End Sub

@@ -110,6 +110,9 @@ Public Class PlaybackTests
             played.Add(Text("lblTrackInfo"))
         Next
         Assert.True(played.Count > 2)
+        Key(Keys.Delete)
+        Main.Button10.PerformClick()
+        Assert.True(Player.Playing)
         Click("randomPlayToolStripMenuItem")
         Assert.Equal("RANDOM: OFF", Text("lblRandom"))
     End Sub
