@@ -25,7 +25,6 @@ Public Partial Class MainForm
 		If lstMediaList.SelectedItems.Count <= 0 Then lstMediaList.SelectedIndex = 0 
 		
 		Dim dat As PlayListData
-		Dim mp3 As MP3TagData = New MP3TagData
 		
 		dat = CType(lstMediaList.SelectedItem, PlayListData)
 		
@@ -160,7 +159,6 @@ Public Partial Class MainForm
 	End Sub
 
 	Sub LstMediaListDoubleClick(ByVal sender As Object, ByVal e As EventArgs) Handles lstMediaList.DoubleClick
-		Dim pld As PlayListData = CType(lstMediaList.SelectedItem, PlayListData)
 		mp.Stop()
 		mp.Close()
 		tmrTimer.Enabled = True
@@ -305,7 +303,6 @@ Public Partial Class MainForm
 
 	Private Sub LstMediaListDragDrop(ByVal sender As Object, ByVal e As DragEventArgs) Handles lstMediaList.DragDrop
 	Dim s As String
-	Dim mp3 As MP3TagData = New MP3TagData
 	Dim frmLoading As LoadingForm = New LoadingForm()
 	
 	frmLoading.Show()
@@ -361,7 +358,6 @@ End Sub
 	'Add all files in a directory to list
 	Sub AddDirectoryToList(dirN As String, modifier As Integer)
 		Dim fileNameList(0) As String
-		Dim iCounter As Integer = 0
 		Dim fName As String
 		Dim fileList() As String
 		Dim name As String
@@ -641,7 +637,6 @@ End Sub
 		If lstMediaList.SelectedItems.Count <= 0 Then lstMediaList.SelectedIndex = 0 
 		
 		Dim dat As PlayListData
-		Dim mp3 As MP3TagData = New MP3TagData
 		
 		dat = CType(lstMediaList.SelectedItem, PlayListData)
 		
@@ -723,7 +718,6 @@ End Sub
 		If lstMediaList.SelectedItems.Count <= 0 Then lstMediaList.SelectedIndex = 0 
 		
 		Dim dat As PlayListData
-		Dim mp3 As MP3TagData = New MP3TagData
 		
 		dat = CType(lstMediaList.SelectedItem, PlayListData)
 		
