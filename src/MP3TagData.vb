@@ -65,7 +65,7 @@ L0:
         stream.Read(data, 0, length)
         Dim s As String = System.Text.Encoding.ASCII.GetString(data)
         Dim c As Char()
-        c = {Char.Parse(" "), Char.Parse(Chr(0))}
+        c = {" "c, Chr(0)}
 
         ' Fields are padded with spaces or NULs: "Song" plus 26 NULs gives "Song".
         s = s.Trim(c)

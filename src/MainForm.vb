@@ -59,7 +59,7 @@ Public Partial Class MainForm
 		End If
 
 		' Track numbers are shown starting from 1.
-		lblTrackInfo.Text = "TRACK: #" & CType(lstMediaList.SelectedIndex + 1, String) & " - " & lstMediaList.SelectedItem.ToString()
+		lblTrackInfo.Text = "TRACK: #" & (lstMediaList.SelectedIndex + 1) & " - " & lstMediaList.SelectedItem.ToString()
 
 		' traVolume runs from 0 to 100 in the designer, so this passes 0 to 1000 to the player.
 		mp.Volume = traVolume.value * 10
@@ -155,7 +155,7 @@ Public Partial Class MainForm
 			'Close loading form after files load
 			frmLoading.Close()
 		End If
-		lblInfo.Text = "SONGS: " & CType(lstMediaList.Items.Count, String)
+		lblInfo.Text = "SONGS: " & lstMediaList.Items.Count
 	End Sub
 
 	Sub LstMediaListDoubleClick(ByVal sender As Object, ByVal e As EventArgs) Handles lstMediaList.DoubleClick
@@ -167,7 +167,7 @@ Public Partial Class MainForm
 	End Sub
 	
 	Sub TraVolumeScroll(ByVal sender As Object, ByVal e As EventArgs) Handles traVolume.Scroll
-	lblVolume.Text = "VOL: " & CType(traVolume.value, String)  & "%"
+	lblVolume.Text = "VOL: " & traVolume.value  & "%"
 	mp.Volume = traVolume.value * 10
 	End Sub
 
@@ -244,7 +244,7 @@ Public Partial Class MainForm
 			End If
 			lstMediaList.Items.Remove(lstMediaList.SelectedItem)
 		End While
-		lblInfo.Text = "SONGS: " & CType(lstMediaList.Items.Count, String)
+		lblInfo.Text = "SONGS: " & lstMediaList.Items.Count
 
 		'play the selected media with Return key press
 		ElseIf e.KeyCode = Keys.Return Then
@@ -316,7 +316,7 @@ Public Partial Class MainForm
 		
 	Next
 	frmLoading.Close()
-	lblInfo.Text = "SONGS: " & CType(lstMediaList.Items.Count, String)
+	lblInfo.Text = "SONGS: " & lstMediaList.Items.Count
 	End Sub
 	
 	'Add song to playlist
@@ -464,7 +464,7 @@ End Sub
 	Sub mnuSODelete_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuSODelete.Click
 	If lstMediaList.SelectedIndex < playingIndex Then playingIndex = playingIndex - 1
 	lstMediaList.Items.Remove(lstMediaList.SelectedItem)
-	lblInfo.Text = "SONGS: " & CType(lstMediaList.Items.Count, String)
+	lblInfo.Text = "SONGS: " & lstMediaList.Items.Count
 	End Sub
 	
 	' Show info dialog of selected song
@@ -510,7 +510,7 @@ End Sub
 		' in the same form as any imported M3U.
 		If System.IO.File.Exists("gongapl.dat") = True Then
 			ImportPlayList("gongapl.dat")
-			lblInfo.Text = "SONGS: " & CType(lstMediaList.Items.Count, String)
+			lblInfo.Text = "SONGS: " & lstMediaList.Items.Count
 		End If
 		' The date is set once, at load, and is not refreshed while the program runs.
 		Label2.Text = DateTime.Today.Date
@@ -663,7 +663,7 @@ End Sub
 			lstMediaList.SelectedIndex = i
 		End If
 
-		lblTrackInfo.Text = "TRACK: #" & CType(lstMediaList.SelectedIndex + 1, String) & " - " & lstMediaList.SelectedItem.ToString()
+		lblTrackInfo.Text = "TRACK: #" & (lstMediaList.SelectedIndex + 1) & " - " & lstMediaList.SelectedItem.ToString()
 
 		mp.Volume = traVolume.value * 10
 		mp.Play()
@@ -744,7 +744,7 @@ End Sub
 			lstMediaList.SelectedIndex = i
 		End If
 
-		lblTrackInfo.Text = "TRACK: #" & CType(lstMediaList.SelectedIndex + 1, String) & " - " & lstMediaList.SelectedItem.ToString()
+		lblTrackInfo.Text = "TRACK: #" & (lstMediaList.SelectedIndex + 1) & " - " & lstMediaList.SelectedItem.ToString()
 
 		mp.Volume = traVolume.value * 10
 		mp.Play()
