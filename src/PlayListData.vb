@@ -1,10 +1,10 @@
 Public Class PlayListData
     Private sFileName As String
     Private sTitle As String
-    Private lLength As Long 'In miliseconds
+    Private lLength As Long 'In seconds
 
     ''' <summary>
-    ''' longLength is in milliseconds; 0 means the length is unknown.
+    ''' longLength is in seconds; 0 or less means the length is unknown.
     ''' </summary>
     Public Sub New(ByVal strFileName As String, ByVal strTitle As String, Optional ByVal longLength As Long = 0)
         sFileName = strFileName
